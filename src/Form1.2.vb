@@ -17,8 +17,8 @@ Partial Public Class Form1
         Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.InvariantCulture
         Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
 
-        ' Any exception inside the loop, including a bad heater value, ends this server thread.
-        ' Later requests get no reply.
+        ' A request that fails inside the loop, such as a bad heater value, is answered ERR and
+        ' the next request is served as usual.
         Try
             ' Bound to loopback only, so only processes on this machine can send requests. The
             ' port is 45000, or 45001 for the second instance.
@@ -41,6 +41,7 @@ Partial Public Class Form1
                 ' Splits "P3:50" into "P3" and "50". Only the heater branches use toks(1).
                 Dim toks() As String = returnData.Split(":"c)
 
+                Try
                 'ST - Temp
                 If returnData.ToString = "ST" Then
                     ' Invariant culture keeps '.' as the decimal separator whatever the Windows
@@ -150,6 +151,7 @@ Partial Public Class Form1
                 ElseIf returnData = "XS:6" Then
                     CommandString("XS:6")
                     Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes("1")
+                    ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
 
                 Else
@@ -158,6 +160,11 @@ Partial Public Class Form1
                     Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes("ERR")
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
                 End If
+
+                Catch ex As Exception
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes("ERR")
+                    ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
+                End Try
 
             End While
             ascomServer.Close()
