@@ -343,9 +343,8 @@ Partial Public Class Form1
         Dim ni = New CultureInfo("en-US", False).NumberFormat
 
 
-        ' Maps the battery voltage to a percent step, for example 12.45 V gives 70%. A value
-        ' between 11.5 and 11.6 matches no branch and leaves the bar unchanged. The input is
-        ' returned as is.
+        ' Maps the battery voltage to a percent step, for example 12.45 V gives 70%, and anything
+        ' below 11.6 V gives 10%. The input is returned as is.
         If b >= 12.7 Then
             batt_level.Value = 100
             batt_percent.Text = "100%"
@@ -394,7 +393,7 @@ Partial Public Class Form1
             batt_level.Value = 20
             batt_percent.Text = "20%"
             batt_level.ForeColor = Color.Yellow
-        ElseIf b <= 11.5 Then
+        Else
             batt_level.Value = 10
             batt_percent.Text = "10%"
             batt_level.ForeColor = Color.Red
