@@ -607,6 +607,18 @@ Partial Public Class Form1
             DewBLabel.Text = "Dew B CH"
         End Try
 
+        ' The focus motor presets saved by the Edit labels; the minus button holds the negated
+        ' preset. Where nothing is saved the designer's steps stay.
+        Dim plus_buttons() As LogInButton = {xs_motor_step_plus_1, xs_motor_step_plus_2, xs_motor_step_plus_3, xs_motor_step_plus_4}
+        Dim min_buttons() As LogInButton = {xs_motor_step_min_1, xs_motor_step_min_2, xs_motor_step_min_3, xs_motor_step_min_4}
+        For i As Integer = 0 To 3
+            Dim rate As String = GetSetting("Pegasus", instance, "motor_rate" & (i + 1))
+            If rate <> "" Then
+                plus_buttons(i).Text = rate
+                min_buttons(i).Text = CStr(-CDbl(rate))
+            End If
+        Next
+
 
         'Auto-Connect logic
 
