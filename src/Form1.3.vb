@@ -97,11 +97,11 @@ Partial Public Class Form1
         Dim blnHeader As Boolean = True
 
 
-        ' The writer is opened outside the Try, so a missing folder throws to the caller. The
+        ' The writer is opened outside the Try, in the folder that the graph export creates. The
         ' folder name is only minute-precise, so a second export of the same chart in that minute
         ' overwrites the file.
         Dim objStreamWriter As StreamWriter = New StreamWriter( _
-         My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\EldeLix\" + instance + "\" + Date.Now.ToString("yyyy_MM_dd_HH_mm") + "\" + chart_type + ".csv")
+         My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Pegasus Astro\" + instance + "\" + Date.Now.ToString("yyyy_MM_dd_HH_mm") + "\" + chart_type + ".csv")
 
         sbBuilder.Clear()
 

@@ -53,6 +53,7 @@ Partial Class Form1
         'Exports debug info to the documents folder
 
         Try
+            My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Pegasus Astro\PPB")
             Dim log = New StringBuilder
             For Each item In lbConnections.Items
                 log.AppendLine(item)
