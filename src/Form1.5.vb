@@ -122,6 +122,32 @@ Partial Class Form1
 
     End Sub
 
+    Private Sub GlobalONToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GlobalONToolStripMenuItem.Click
+        'Turn on both ports
+        Try
+            CommandString("P1:1", False)
+            CommandString("P2:1", False)
+            OnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.Toggled
+            OnOffSwitch2.Toggled = LogInOnOffSwitch.Toggles.Toggled
+        Catch
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Private Sub GlobalOFFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GlobalOFFToolStripMenuItem.Click
+        'Turn off both ports
+        Try
+            CommandString("P1:0", False)
+            CommandString("P2:0", False)
+            OnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.NotToggled
+            OnOffSwitch2.Toggled = LogInOnOffSwitch.Toggles.NotToggled
+        Catch
+            Exit Sub
+        End Try
+
+    End Sub
+
     Private Sub ToolStripButton5_Click(sender As Object, e As EventArgs) Handles ToolStripButton5.Click
         ' The button's check state is flipped here by hand, so it always matches the opacity (0.7
         ' when checked, 1 when not).
