@@ -32,6 +32,11 @@ Public Module Helpers
         Return Run(target, name, target, EventArgs.Empty)
     End Function
 
+    ''' <summary>A mouse click on one of the theme's controls.</summary>
+    Public Sub Press(control As Control)
+        Run(control, "OnClick", EventArgs.Empty)
+    End Sub
+
     Public Function Field(target As Object, name As String) As Object
         Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
     End Function
