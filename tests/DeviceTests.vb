@@ -11,8 +11,24 @@ Public Class DeviceTests
                 Assert.Equal("45%", form.txtboxRH.Text)
                 Assert.Equal("9.1°C", form.txtboxDP.Text)
 
+                ' The poll loop unlocks the switches last on connect.
+                Assert.True(WaitFor(Function() form.OnOffSwitch1.Enabled))
                 Press(form.OnOffSwitch1)
                 Assert.Equal("1", form.CommandString("PA").Split(":"c)(6))
+            Finally
+                Close(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ABrokenSensorShowsDashesAndTheWarning()
+        Using device As StandIn = Helpers.Device("--no-sensor"), answers As New Dialogs()
+            Dim form As PPB.Form1 = OpenMain()
+            Try
+                Connect(form)
+                Assert.True(WaitFor(Function() form.WarnBox.Visible), "no sensor warning")
+                Assert.Equal({"-", "-", "-"}, {form.txtboxTemp.Text, form.txtboxRH.Text, form.txtboxDP.Text})
             Finally
                 Close(form)
             End Try
