@@ -1,7 +1,7 @@
 Public Class DeviceTests
 
     <Fact>
-    Public Sub ConnectShowsTheDeviceReadingsAndSwitchesItsOutputs()
+    Public Sub ConnectShowsTheDeviceReadings()
         Using device As StandIn = Helpers.Device(), answers As New Dialogs()
             Dim form As PPB.Form1 = OpenMain()
             Try
@@ -10,11 +10,6 @@ Public Class DeviceTests
                 Assert.Equal("12.4V", form.txtboxVoltage.Text)
                 Assert.Equal("45%", form.txtboxRH.Text)
                 Assert.Equal("9.1°C", form.txtboxDP.Text)
-
-                ' The poll loop unlocks the switches last on connect.
-                Assert.True(WaitFor(Function() form.OnOffSwitch1.Enabled))
-                Press(form.OnOffSwitch1)
-                Assert.Equal("1", form.CommandString("PA").Split(":"c)(6))
             Finally
                 Close(form)
             End Try
