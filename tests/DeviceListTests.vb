@@ -53,9 +53,6 @@ Public Class DeviceListTests
                 Click(form, "BTComboBox_Click")
                 Assert.Equal({"Auto Select"}, form.BTComboBox.Items.Cast(Of String)().ToArray())
                 form.BTComboBox.SelectedItem = "Auto Select"
-                ' The previous test's Dialogs looks once more for a box up to 100 ms after it is
-                ' disposed, and would answer this one itself.
-                WaitFor(Function() False, 0.2)
                 Click(form, "ConnectButton_Click")
                 Assert.True(answers.WaitFor(1))
                 Assert.Equal("Cannot discover a known device", answers.Texts(0))

@@ -122,11 +122,12 @@ Public Module Helpers
         Public ReadOnly Texts As New List(Of String)
         Private ReadOnly answers As Queue(Of String)
         Private ReadOnly seen As New HashSet(Of Form)
+        Private ReadOnly watcher As Thread
         Private running As Boolean = True
 
         Public Sub New(ParamArray answers() As String)
             Me.answers = New Queue(Of String)(answers)
-            Dim watcher As New Thread(AddressOf Watch) With {.IsBackground = True}
+            watcher = New Thread(AddressOf Watch) With {.IsBackground = True}
             watcher.Start()
         End Sub
 
@@ -140,7 +141,7 @@ Public Module Helpers
                 Try
                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                         Dim box As Boolean = f.GetType().Name = "MessageBoxForm" Or f.GetType() Is GetType(Form)
-                        If box AndAlso f.Visible AndAlso seen.Add(f) Then f.BeginInvoke(Sub() Answer(f))
+                        If box AndAlso running AndAlso f.Visible AndAlso seen.Add(f) Then f.BeginInvoke(Sub() Answer(f))
                     Next
                 Catch
                 End Try
@@ -171,7 +172,9 @@ Public Module Helpers
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            ' The next test's boxes are not this watcher's to answer.
             running = False
+            watcher.Join()
         End Sub
     End Class
 
