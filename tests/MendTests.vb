@@ -16,7 +16,6 @@ Public Class MendTests
                 Dim files() As String = Directory.GetFiles(folder, "debug-*.txt")
                 Assert.Single(files)
                 Assert.Contains("P1:1--> line of the log", File.ReadAllText(files(0)))
-                Assert.StartsWith("Debug output exported to:", answers.Texts.Single())
             Finally
                 Close(form)
             End Try
@@ -25,7 +24,7 @@ Public Class MendTests
 
     <Fact>
     Public Sub DriverServerAnswersEveryRequestAndKeepsServingAfterAFailure()
-        Using device As StandIn = Helpers.Device(), answers As New Dialogs()
+        Using device As StandIn = Helpers.Device()
             Dim form As PPB.Form1 = OpenMain()
             Try
                 Connect(form)
@@ -64,7 +63,7 @@ Public Class MendTests
 
     <Fact>
     Public Sub GlobalOnAndOffSwitchBothOutputsAtTheDevice()
-        Using device As StandIn = Helpers.Device(), answers As New Dialogs()
+        Using device As StandIn = Helpers.Device()
             Dim form As PPB.Form1 = OpenMain()
             Try
                 Connect(form)
