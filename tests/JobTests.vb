@@ -220,8 +220,6 @@ Public Class JobTests
         File.Move("changelog.txt", "changelog.txt.aside")
         Try
             Using answers As New Dialogs()
-                ' A previous test's dialog watcher may look for one more tenth of a second.
-                WaitFor(Function() False, 0.2)
                 Click(form, "LogInButton3_Click_1")
                 Assert.True(answers.WaitFor(1))
                 Assert.Equal({"Changelog Does Not Exist"}, answers.Texts)
