@@ -19,14 +19,15 @@ Public Class JobTests
             Try
                 Connect(form)
                 form.ComboboxUnits.SelectedIndex = 1
-                Assert.True(WaitFor(Function() form.txtboxTemp.Text = "70.7°F"), form.txtboxTemp.Text)
-                Assert.Equal("48.4°F", form.txtboxDP.Text)
+                ' Temperature and dew point come from the same poll, one box after the other.
+                Assert.True(WaitFor(Function() form.txtboxTemp.Text = "70.7°F" AndAlso form.txtboxDP.Text = "48.4°F"), form.txtboxTemp.Text & " " & form.txtboxDP.Text)
                 Assert.Equal("1", GetSetting("Pegasus", "PPB", "imperial"))
                 form.ComboboxUnits.SelectedIndex = 0
                 Assert.True(WaitFor(Function() form.txtboxTemp.Text = "21.5°C"), form.txtboxTemp.Text)
                 Assert.Equal("0", GetSetting("Pegasus", "PPB", "imperial"))
             Finally
                 Close(form)
+                SaveSetting("Pegasus", "PPB", "imperial", "0")
             End Try
         End Using
     End Sub
