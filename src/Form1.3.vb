@@ -618,12 +618,11 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Returns at once. The dialog runs on its own thread, so the caller goes on.
+    ''' Returns at once. The dialog is posted to the main window's thread, so the caller goes on.
     ''' </summary>
     Private Sub UpgradeFirmware()
         Dim childform = New Form3
-        Dim t As New Thread(AddressOf childform.ShowDialog)
-        t.Start()
+        BeginInvoke(New MethodInvoker(Sub() childform.ShowDialog()))
 
     End Sub
 

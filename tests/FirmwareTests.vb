@@ -1,65 +1,89 @@
 Imports System.IO
-Imports System.IO.Ports
 
 Public Class FirmwareTests
 
     Private Const Done As String = "FIRMWARE UPLOAD WAS SUCCESSFUL - YOU CAN CLOSE THIS WINDOW"
+    Private Const Uploading As String = "UPLOADING FIRMWARE - DO NOT DISCONNECT"
 
     ''' <summary>
-    ''' Form3 as UpgradeFirmware creates it, for the model that the poll loop found (PPBADV), runs
-    ''' firmware\avrdude.exe from the working folder, which leads, as at the start, to
-    ''' stubs/firmware.
+    ''' Yes to the offer at connect opens the firmware window as the program does, on the main
+    ''' window's thread; its Firmware Upload runs firmware\avrdude.exe from the working folder,
+    ''' which leads, as at the start, to stubs/firmware. The window refuses a model other than the
+    ''' one that the poll loop found.
     ''' </summary>
     <Fact>
     Public Sub FirmwareUploadFlashesOnlyTheModelThatWasFound()
         Link(Path.Combine(Root, "stubs", "firmware"), "firmware")
         Link(Path.Combine(Root, "stubs", "firmware", "avrdude.exe"), "firmware\avrdude.exe")
-        PPB.Form1.PPB_type = "PPBADV"
-        PPB.Form1.ComPortName = "COM7"
 
-        Using device As StandIn = Helpers.Device("--model", "PPBADV", "--firmware", "2.5")
-            Dim window As New PPB.Form3()
+        Using device As StandIn = Helpers.Device("--model", "PPBADV", "--firmware", "2.5"), answers As New Dialogs("Yes")
+            Dim form As PPB.Form1 = OpenMain()
             Try
-                window.Show()
-                Click(window, "Button1_Click")
-                Assert.True(WaitFor(Function() window.status.Text = Done, 60), window.TextBox1.Text)
+                ' Connect as a user does; Yes to the offer disconnects at once.
+                Dim window As PPB.Form3 = Upload(Sub()
+                                                     Click(form, "BTComboBox_Click")
+                                                     form.BTComboBox.SelectedItem = "PPBTEST1 (COM7)"
+                                                     Click(form, "ConnectButton_Click")
+                                                 End Sub)
+                Assert.Contains("v2.5 -> v2.6", answers.Texts.Single())
+                Assert.Equal(Done, window.status.Text)
+                Assert.Contains("-> Device Discovered: Pocket Powerbox Advance", window.TextBox1.Text)
+                Connect(form)
+                Assert.True(WaitFor(Function() form.LabelFirmware.Text = "Firmware: v2.6"), form.LabelFirmware.Text)
+                Assert.Single(answers.Texts)
             Finally
-                window.Dispose()
+                Close(form)
             End Try
-            Assert.True(WaitFor(Function() Answer("PV") = "2.6"), "the device does not run 2.6")
         End Using
 
         Using device As StandIn = Helpers.Device("--model", "PPBMicro", "--firmware", "2.5"), answers As New Dialogs()
-            Dim window As New PPB.Form3()
+            Dim form As PPB.Form1 = OpenMain()
             Try
-                window.Show()
-                Click(window, "Button1_Click")
+                PPB.Form1.PPB_type = "PPBADV"
+                PPB.Form1.ComPortName = "COM7"
+                Dim window As PPB.Form3 = Upload(Sub() Run(form, "UpgradeFirmware"))
                 Assert.Equal({"Cannot verify 100% your Powerbox type"}, answers.Texts)
                 Assert.DoesNotContain("Starting Firmware Update", window.TextBox1.Text)
-                Assert.NotEqual("UPLOADING FIRMWARE - DO NOT DISCONNECT", window.status.Text)
             Finally
-                window.Dispose()
+                Close(form)
             End Try
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Runs open, which leads the program to open the firmware window, presses Firmware Upload in
+    ''' it once, and closes it when the upload has ended or has not begun; returns the window.
+    ''' </summary>
+    Private Shared Function Upload(open As Action) As PPB.Form3
+        Dim window As PPB.Form3 = Nothing
+        Dim ended As Boolean = False
+        Dim apart As Boolean = False
+        Using timer As New Timer() With {.Interval = 200}
+            AddHandler timer.Tick,
+                Sub()
+                    If window Is Nothing Then
+                        window = Application.OpenForms.OfType(Of PPB.Form3)().FirstOrDefault()
+                        If window Is Nothing Then Return
+                        apart = window.InvokeRequired
+                        Click(window, "Button1_Click")
+                    ElseIf Not ended AndAlso window.status.Text <> Uploading Then
+                        ended = True
+                        window.Close()
+                    End If
+                End Sub
+            timer.Start()
+            open()
+            Assert.True(WaitFor(Function() ended, 90), If(window Is Nothing, "no firmware window", window.TextBox1.Text))
+            ' On a thread of its own the window hangs in Mono's X11 driver.
+            Assert.False(apart, "the firmware window runs on a thread of its own")
+        End Using
+        Return window
+    End Function
 
     ''' <summary>Makes the link name -> target in the working folder, with ln as the start does.</summary>
     Private Shared Sub Link(target As String, name As String)
         ' Mono's argument parsing keeps a backslash inside single quotes.
         Process.Start("ln", "-sfn '" & target & "' '" & name & "'").WaitForExit()
     End Sub
-
-    ''' <summary>One command to the device on COM7 and its reply, Nothing while it is silent.</summary>
-    Private Shared Function Answer(command As String) As String
-        Using port As New SerialPort("COM7", 9600) With {.ReadTimeout = 1000}
-            port.Open()
-            port.WriteLine(command)
-            Try
-                Return port.ReadLine().Trim()
-            Catch ex As TimeoutException
-                Return Nothing
-            End Try
-        End Using
-    End Function
 
 End Class
