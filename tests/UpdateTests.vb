@@ -5,7 +5,8 @@ Public Class UpdateTests
 
     ''' <summary>
     ''' The update stand-in serves the release text off the network; the program reaches it through
-    ''' WebRequest.DefaultWebProxy (Mono reads http_proxy only once per process).
+    ''' WebRequest.DefaultWebProxy (Mono reads http_proxy only once per process). The link in
+    ''' the notice downloads the served release and starts it; a failed download says why.
     ''' </summary>
     <Fact>
     Public Sub UpdateCheckComparesTheReleaseTextWithTheRunningVersion()
@@ -31,6 +32,23 @@ Public Class UpdateTests
                 Assert.True(WaitFor(Function() Notice() IsNot Nothing), "no notice for a new version")
                 Dim shown As PPB.UpdateForm = Notice()
                 Assert.Contains("->9.9.9.9", CStr(shown.Invoke(Function() shown.TextBox1.Text)))
+
+                ' Click to update downloads the served program into the home's Downloads and starts it.
+                Dim served_program As String = Path.Combine(served, "downloads.example", "release", "files", "ppb_current.exe")
+                Directory.CreateDirectory(Path.GetDirectoryName(served_program))
+                File.Copy(GetType(PPB.Form1).Assembly.Location, served_program, True)
+                Process.Start("cert-sync", "--quiet --user """ & Path.Combine(served, "update-server.pem") & """").WaitForExit()
+                Dim downloaded As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "Downloads", "ppb_current.exe")
+                Directory.CreateDirectory(Path.GetDirectoryName(downloaded))
+                Dim boxes As Integer = answers.Texts.Count
+                shown.Invoke(Sub() Run(shown, "LinkLabel1_LinkClicked", shown.LinkLabel1, New LinkLabelLinkClickedEventArgs(shown.LinkLabel1.Links(0))))
+                Process.Start("pkill", "-f ppb_current.exe").WaitForExit()
+                Assert.Equal(boxes, answers.Texts.Count)
+                Assert.Equal(File.ReadAllBytes(served_program), File.ReadAllBytes(downloaded))
+
+                File.Delete(served_program)
+                shown.Invoke(Sub() Run(shown, "LinkLabel1_LinkClicked", shown.LinkLabel1, New LinkLabelLinkClickedEventArgs(shown.LinkLabel1.Links(0))))
+                Assert.Contains("(404) Not Found", answers.Texts.Last())
                 shown.Invoke(Sub() shown.Close())
 
                 File.Delete(release)
