@@ -29,7 +29,7 @@ Public Class UpdateTests
 
                 File.WriteAllText(release, "9.9.9.9" & vbLf)
                 Click(form, "CheckForUpdatesToolStripMenuItem_Click")
-                Assert.True(WaitFor(Function() Notice() IsNot Nothing), "no notice for a new version")
+                Assert.True(WaitFor(Function() Notice() IsNot Nothing AndAlso Notice().IsHandleCreated), "no notice for a new version")
                 Dim shown As PPB.UpdateForm = Notice()
                 Assert.Contains("->9.9.9.9", CStr(shown.Invoke(Function() shown.TextBox1.Text)))
 
