@@ -59,13 +59,17 @@ Public Module Helpers
 
     ''' <summary>
     ''' Disconnects with the Connect button and lets the driver server see one more request, so
-    ''' that it leaves its loop and frees its port before the next test; then closes the window.
+    ''' that it leaves its loop and frees its port before the next test; then waits for the poll
+    ''' worker, which the program only asks to cancel, to end its last pass, so that no thread
+    ''' paints the closed window during the next test or while the run unloads the tests;
+    ''' then closes the window.
     ''' </summary>
     Public Sub Close(form As PPB.Form1)
         If CBool(Field(form, "isConnected")) Then
             Click(form, "ConnectButton_Click")
             Ask(CInt(Field(form, "udp_port")), "S#")
         End If
+        Assert.True(WaitFor(Function() Not form.PollWorker.IsBusy), "the poll worker does not end")
         form.Dispose()
     End Sub
 
