@@ -22,7 +22,7 @@ Partial Public Class Form1
         Try
             ' Bound to loopback only, so only processes on this machine can send requests. The
             ' port is 45000, or 45001 for the second instance.
-            Dim ascomServer As New UdpClient(New IPEndPoint(IPAddress.Loopback, udp_port))
+            Using ascomServer As New UdpClient(New IPEndPoint(IPAddress.Loopback, udp_port))
 
             ' A send that cannot complete gives up after 2 seconds instead of blocking the loop.
             ascomServer.Client.SendTimeout = 2000
@@ -167,7 +167,7 @@ Partial Public Class Form1
                 End Try
 
             End While
-            ascomServer.Close()
+            End Using
 
         Catch ex As Exception
         End Try
