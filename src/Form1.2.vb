@@ -372,11 +372,11 @@ Partial Public Class Form1
         ElseIf b >= 12.1 Then
             batt_level.Value = 50
             batt_percent.Text = "50%"
-            batt_level.ForeColor = Color.Green
+            batt_level.ForeColor = Color.Yellow
         ElseIf b >= 12 Then
             batt_level.Value = 45
             batt_percent.Text = "45%"
-            batt_level.ForeColor = Color.Green
+            batt_level.ForeColor = Color.Yellow
         ElseIf b >= 11.9 Then
             batt_level.Value = 30
             batt_percent.Text = "30%"
