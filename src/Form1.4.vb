@@ -598,11 +598,13 @@ Partial Public Class Form1
                     DEVPKEY_Device_BusReportedDeviceDesc = New DEVPROPKEY With {.fmtid = New Guid("540B947E-8B40-45BC-A8A2-6A0B894CBDA2"), .pid = 4}
                     Dim propertyType As UInteger = 0
                     Dim Property1 As IntPtr = Marshal.AllocHGlobal(260 * Marshal.SystemDefaultCharSize)
-                    Form1.SetupDiGetDeviceProperty(lpDeviceInfoSet, DeviceInfoData, DEVPKEY_Device_BusReportedDeviceDesc, propertyType, Property1, 2048, PropertyBufferSize, 0)
+                    Form1.SetupDiGetDeviceProperty(lpDeviceInfoSet, DeviceInfoData, DEVPKEY_Device_BusReportedDeviceDesc, propertyType, Property1, 260 * Marshal.SystemDefaultCharSize, PropertyBufferSize, 0)
 
                     Dim friend_name As String = Marshal.PtrToStringUni(Property1)
+                    Marshal.FreeHGlobal(Property1)
 
                     If ProStr.StartsWith("USB\VID_0403&PID_6015") And friend_name.StartsWith("PPB") Then
+                        Form1.SetupDiDestroyDeviceInfoList(lpDeviceInfoSet)
                         Return friend_name
                     End If
                 End If

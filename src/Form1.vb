@@ -129,7 +129,7 @@ Partial Public Class Form1
     ''' PropertyRegDataType skips reporting the registry data type.
     ''' </summary>
     <DllImport("setupapi.dll", EntryPoint:="SetupDiGetDeviceRegistryPropertyW", ExactSpelling:=True, CharSet:=CharSet.Unicode, SetLastError:=True)> _
-    Private Shared Function SetupDiGetDeviceRegistryProperty(ByVal DeviceInfoSet As Integer, ByRef DeviceInfoData As SP_DEVINFO_DATA, ByVal [Property] As SetupDiGetDeviceRegisTryPropertyEnum, ByVal PropertyRegDataType As IntPtr, ByVal PropertyBuffer As Byte(), ByVal PropertyBufferSize As Integer, ByRef RequiredSize As Integer) As Boolean
+    Private Shared Function SetupDiGetDeviceRegistryProperty(ByVal DeviceInfoSet As IntPtr, ByRef DeviceInfoData As SP_DEVINFO_DATA, ByVal [Property] As SetupDiGetDeviceRegisTryPropertyEnum, ByVal PropertyRegDataType As IntPtr, ByVal PropertyBuffer As Byte(), ByVal PropertyBufferSize As Integer, ByRef RequiredSize As Integer) As Boolean
     End Function
 
     ''' <summary>

@@ -20,9 +20,10 @@
  * hands back from Marshal.GetLastWin32Error; on success errno is set to 0. The CM_ functions
  * return a CONFIGRET code, 0 for success.
  *
- * Device-information-set handles are small integers (1, 2, ...), because one caller passes the
- * handle as a 32-bit Integer. Device instance numbers (DevInst) are process-wide and stable: the
- * n-th serial number ever seen (from 0) gets 3n+1 (hub), 3n+2 (USB device), 3n+3 (port).
+ * Device-information-set handles are pointer-sized numbers above 4 GiB (HANDLE_BASE + 1, + 2,
+ * ...), as the heap addresses that 64-bit Windows hands out are, so a caller that cuts one to 32
+ * bits loses it. Device instance numbers (DevInst) are process-wide and stable: the n-th serial
+ * number ever seen (from 0) gets 3n+1 (hub), 3n+2 (USB device), 3n+3 (port).
  *
  * The list is read afresh by each SetupDiGetClassDevsW, and the set keeps that snapshot. An
  * unset variable or a missing file means no devices; a file that cannot be read makes
@@ -101,6 +102,7 @@ typedef struct {
 #define DEVPROP_TYPE_STRING 0x12
 
 #define INVALID_HANDLE_VALUE ((void *)(intptr_t)-1)
+#define HANDLE_BASE ((uintptr_t)1 << 32)
 
 /* {36FC9E60-C465-11CF-8056-444553540000}: the USB device setup class */
 static const GUID GUID_DEVCLASS_USB = {0x36FC9E60, 0xC465, 0x11CF, {0x80, 0x56, 0x44, 0x45, 0x53, 0x54, 0x00, 0x00}};
@@ -333,9 +335,8 @@ static void put_utf16(uint8_t *dst, const char *src, size_t count)
 
 static devset_t *get_set(void *handle)
 {
-    /* One caller passes the handle as a 32-bit Integer, so only the low 32 bits count. */
-    uint32_t h = (uint32_t)(uintptr_t)handle;
-    if (h == 0 || h > (uint32_t)S->nsets || !S->sets[h - 1].used)
+    uintptr_t h = (uintptr_t)handle - HANDLE_BASE;
+    if (h == 0 || h > (uintptr_t)S->nsets || !S->sets[h - 1].used)
         return NULL;
     return &S->sets[h - 1];
 }
@@ -457,7 +458,7 @@ EXPORT void *SetupDiGetClassDevsW(const GUID *ClassGuid, const WCHAR *Enumerator
     free(present);
     unlock();
     errno = ERROR_SUCCESS;
-    return (void *)(uintptr_t)(slot + 1);
+    return (void *)(HANDLE_BASE + slot + 1);
 }
 
 /* Fills DeviceInfoData for member MemberIndex; False with ERROR_NO_MORE_ITEMS past the end. */
