@@ -179,10 +179,10 @@ Partial Public Class Form1
         If xs_backlash_steps.CheckState = CheckState.Checked Then
             Dim Value As String = InputBox("Enter backlash steps", "Backlash Compensation ", "Type step count")
             ' Input is cut to its first five characters before validation, so 123456 becomes
-            ' 12345. InputBox returns an empty string on Cancel, so an empty value means the user
-            ' cancelled.
+            ' 12345. Only whole numbers pass, so a sign or a decimal point is refused. InputBox
+            ' returns an empty string on Cancel, so an empty value means the user cancelled.
             Value = New String(Value.Take(5).ToArray())
-            If Not IsNumeric(Value) And Not Value = "" Then
+            If Value Like "*[!0-9]*" Then
                 MsgBox("Backlash steps must be a positive numeric value", MsgBoxStyle.Critical, "Error")
                 xs_backlash_steps.CheckState = CheckState.Unchecked
                 Exit Sub
@@ -246,7 +246,7 @@ Partial Public Class Form1
         ' sync.
         Dim Value As String = InputBox("Enter custom speed", "Max speed ", 200)
         Value = New String(Value.Take(5).ToArray())
-        If Not IsNumeric(Value) And Not Value = "" Then
+        If Value Like "*[!0-9]*" Then
             MsgBox("Speed must be a positive numeric value", MsgBoxStyle.Critical, "Error")
             Exit Sub
         End If
@@ -326,10 +326,8 @@ Partial Public Class Form1
                         xs_speed_hsm.Checked = False
                         xs_speed_low.Checked = False
                         xs_speed_custom.Checked = True
-                        ' Convert.ToInt16 accepts only -32768 to 32767. The five-character input
-                        ' allows up to 99999, and a larger stored speed throws here, which ends
-                        ' the sync through the catch.
-                        xs_speed_custom.Text = "Custom (" & CInt(Convert.ToInt16(xs_stp)) & ")"
+                        ' The five-character input allows up to 99999, which CInt takes whole.
+                        xs_speed_custom.Text = "Custom (" & CInt(xs_stp) & ")"
 
                     End If
 
