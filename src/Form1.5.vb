@@ -60,12 +60,11 @@ Partial Class Form1
             Next
             ' The file name has minute resolution and overwrites, so a second export within the
             ' same minute replaces the first.
-            My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Pegasus Astro\PPB\" + "debug-" + DateTime.Now.ToString("yyyy_MM_dd_HH_mm") + ".txt", log.ToString, False)
-            ' The timestamp is built again here, so it matches the written file only if the minute
-            ' has not changed.
-            MsgBox("Debug output exported to:" + My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Pegasus Astro\PPB\" + "debug-" + DateTime.Now.ToString("yyyy_MM_dd_HH_mm") + ".txt", MsgBoxStyle.Information)
+            Dim debug_file As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Pegasus Astro\PPB\" + "debug-" + DateTime.Now.ToString("yyyy_MM_dd_HH_mm") + ".txt"
+            My.Computer.FileSystem.WriteAllText(debug_file, log.ToString, False)
+            MsgBox("Debug output exported to:" + debug_file, MsgBoxStyle.Information)
         Catch ex As Exception
-
+            MsgBox("Error in exporting debug output", MsgBoxStyle.Exclamation, "Pocket Powerbox")
         End Try
     End Sub
 
