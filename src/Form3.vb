@@ -22,6 +22,7 @@ Public Class Form3
             Else
                 SerialPort1.PortName = Form1.ComPortName
                 SerialPort1.BaudRate = 9600
+                SerialPort1.ReadTimeout = 1000
                 SerialPort1.Open()
             End If
 
@@ -42,6 +43,7 @@ Public Class Form3
 
             Else
                  MsgBox("Cannot detect Pocket Powerbox. Better skip firmware upgrade", MsgBoxStyle.Exclamation, "Skipping firmware upgrade")
+                SerialPort1.Close()
                 Exit Sub
             End If
 
@@ -67,6 +69,7 @@ Public Class Form3
                 psi.Arguments = (" -patmega328 -P" & Form1.ComPortName & " -b115200 -D -V -F -carduino -Uflash:w:firmware\" & FilePPBMicro & ":i")
             Else
                 MsgBox("Cannot verify 100% your Powerbox type", MsgBoxStyle.Exclamation, "Aborting Firmware Upload")
+                Button1.Enabled = True
                 Exit Sub
         End If
 
@@ -76,7 +79,7 @@ Public Class Form3
 
             'Encoding Setup for stderr
             Dim enc As Encoding
-            Encoding.GetEncoding(CurrentUICulture.TextInfo.OEMCodePage)
+            enc = Encoding.GetEncoding(CurrentUICulture.TextInfo.OEMCodePage)
 
             'ProcessStartInfo
             With psi
@@ -108,6 +111,9 @@ Public Class Form3
             cmd.BeginErrorReadLine()
 
         Catch ex As Exception
+            SerialPort1.Close()
+            Button1.Enabled = True
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Aborting Firmware Upload")
         End Try
     End Sub
 
@@ -145,7 +151,7 @@ Public Class Form3
                 status.Text = "FIRMWARE UPLOAD WAS SUCCESSFUL - YOU CAN CLOSE THIS WINDOW"
                 status.ForeColor = Color.DarkGreen
                 cmd.Kill
-                ElseIf (text.Contains("programmer Is Not responding") Or text.Contains("can't open device") Or text.Contains(" No such file")) Then
+                ElseIf (text.Contains("programmer is not responding") Or text.Contains("can't open device") Or text.Contains(" No such file")) Then
                     TextBox1.AppendText("==[ Firmware Upload Failed ]==" & Environment.NewLine)
                     status.Text = "FIRMWARE UPLOAD FAILED"
                     Button1.Enabled = True

@@ -51,11 +51,57 @@ Public Class FirmwareTests
     End Sub
 
     ''' <summary>
+    ''' A device that does not answer the probe, and a bootloader that does not answer avrdude
+    ''' after PF, each end the upload as failed, and Firmware Upload can be pressed again.
+    ''' </summary>
+    <Fact>
+    Public Sub FirmwareUploadWithoutAnAnswerFailsAndCanBeRetried()
+        Link(Path.Combine(Root, "stubs", "firmware"), "firmware")
+        Link(Path.Combine(Root, "stubs", "firmware", "avrdude.exe"), "firmware\avrdude.exe")
+        PPB.Form1.PPB_type = "PPBADV"
+        PPB.Form1.ComPortName = "COM7"
+
+        Using device As StandIn = Helpers.Device(), answers As New Dialogs()
+            Dim form As PPB.Form1 = OpenMain()
+            ' The device stops, and goes on after 8 s, so that a window that waits for its answer
+            ' does not wait for ever.
+            device.Signal("STOP")
+            Dim resumer As New Threading.Thread(Sub()
+                                                    Threading.Thread.Sleep(8000)
+                                                    device.Signal("CONT")
+                                                End Sub)
+            resumer.Start()
+            Try
+                Dim window As PPB.Form3 = Upload(Sub() Run(form, "UpgradeFirmware"))
+                Assert.Equal({New TimeoutException().Message}, answers.Texts)
+                Assert.True(window.Button1.Enabled)
+            Finally
+                resumer.Join()
+                Close(form)
+            End Try
+        End Using
+
+        Using device As StandIn = Helpers.Device("--boot-seconds", "0"), answers As New Dialogs()
+            Dim form As PPB.Form1 = OpenMain()
+            Try
+                Dim window As PPB.Form3 = Upload(Sub() Run(form, "UpgradeFirmware"))
+                Assert.Contains("programmer is not responding", window.TextBox1.Text)
+                Assert.Equal("FIRMWARE UPLOAD FAILED", window.status.Text)
+                Assert.True(window.Button1.Enabled)
+            Finally
+                Close(form)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Runs open, which leads the program to open the firmware window, presses Firmware Upload in
-    ''' it once, and closes it when the upload has ended or has not begun; returns the window.
+    ''' it once, and closes it when the upload has ended or has not begun, or after 90 s;
+    ''' returns the window.
     ''' </summary>
     Private Shared Function Upload(open As Action) As PPB.Form3
         Dim window As PPB.Form3 = Nothing
+        Dim deadline As Date = Date.Now.AddSeconds(90)
         Dim ended As Boolean = False
         Dim apart As Boolean = False
         Using timer As New Timer() With {.Interval = 200}
@@ -66,7 +112,7 @@ Public Class FirmwareTests
                         If window Is Nothing Then Return
                         apart = window.InvokeRequired
                         Click(window, "Button1_Click")
-                    ElseIf Not ended AndAlso window.status.Text <> Uploading Then
+                    ElseIf Not ended AndAlso (window.status.Text <> Uploading Or Date.Now > deadline) Then
                         ended = True
                         window.Close()
                     End If

@@ -99,6 +99,11 @@ Public Module Helpers
             proc = Process.Start(psi)
         End Sub
 
+        ''' <summary>Sends the stand-in a signal by name, such as STOP or CONT.</summary>
+        Public Sub Signal(name As String)
+            Process.Start("kill", "-" & name & " " & proc.Id).WaitForExit()
+        End Sub
+
         Public Sub Dispose() Implements IDisposable.Dispose
             ' SIGTERM, so the stand-in removes its link and its device list entry.
             Process.Start("kill", proc.Id.ToString()).WaitForExit()
