@@ -570,7 +570,7 @@ Partial Public Class Form1
 
                     Form1.CM_Get_Device_ID_Size(PropertyBufferSize, property_value, 0)
 
-                    If Form1.CM_Get_Device_ID(property_value, PropertyBuffer, 2048, 0) = 0 Then
+                    If Form1.CM_Get_Device_ID(property_value, PropertyBuffer, PropertyBuffer.Length \ 2, 0) = 0 Then
                         ' CM_Get_Device_ID_Size gives the length in characters without the
                         ' terminator. UTF-16 uses 2 bytes per character, so 20 characters read 40
                         ' bytes.
