@@ -190,9 +190,9 @@ Partial Public Class Form1
 
                     'Check to see if the release string contains the running version
                     Dim UpdateScreenForm = New UpdateForm()
-                    Dim updateLauncher = New Form1.a()
-                    updateLauncher.k = UpdateScreenForm
-                    Dim t_update_launch As New Thread(New ThreadStart(AddressOf updateLauncher.l))
+                    Dim updateLauncher = New UpdateNoticeLauncher()
+                    updateLauncher.Notice = UpdateScreenForm
+                    Dim t_update_launch As New Thread(New ThreadStart(AddressOf updateLauncher.ShowDialog))
                     UpdateScreenForm.TextBox1.Text = "A new software release is available for download ->" + newver + ". We strongly suggest to update to the latest release for new bug fixes and features."
 
                     If (newver.Contains(My.Application.Info.Version.ToString)) Then
@@ -214,21 +214,21 @@ Partial Public Class Form1
         Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.InvariantCulture
         Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
 
-        Dim updateThread As ThreadStart =
+        Dim diagThread As ThreadStart =
             Sub()
                 Try
                     Dim DiagForm = New Form_diag()
-                    Dim diagLauncher = New Form1.d()
-                    diagLauncher.aa = DiagForm
-                    Dim t_update_launch As New Thread(New ThreadStart(AddressOf diagLauncher.ab))
-                    t_update_launch.Start()
+                    Dim diagLauncher = New DiagnosticsLauncher()
+                    diagLauncher.Diagnostics = DiagForm
+                    Dim t_diag_launch As New Thread(New ThreadStart(AddressOf diagLauncher.ShowDialog))
+                    t_diag_launch.Start()
 
                 Catch ex As Exception
 
                 End Try
             End Sub
-        Dim updatesystem As New Thread(updateThread)
-        updatesystem.Start()
+        Dim diagsystem As New Thread(diagThread)
+        diagsystem.Start()
     End Sub
 
 

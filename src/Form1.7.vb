@@ -2,25 +2,26 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Shows the update notice k modally on the thread that runs l (t_update starts that thread).
+    ''' Shows the update notice modally on the thread that runs ShowDialog (t_update starts that
+    ''' thread).
     ''' </summary>
-    Public Class a
-        Public k As UpdateForm
+    Public Class UpdateNoticeLauncher
+        Public Notice As UpdateForm
 
-        Public Sub l()
-            k.ShowDialog()
+        Public Sub ShowDialog()
+            Notice.ShowDialog()
         End Sub
     End Class
 
     ''' <summary>
-    ''' Shows the diagnostics form aa modally on the thread that runs ab (t_diag starts that
+    ''' Shows the diagnostics form modally on the thread that runs ShowDialog (t_diag starts that
     ''' thread).
     ''' </summary>
-    Public Class d
-        Public aa As Form_diag
+    Public Class DiagnosticsLauncher
+        Public Diagnostics As Form_diag
 
-        Public Sub ab()
-            aa.ShowDialog()
+        Public Sub ShowDialog()
+            Diagnostics.ShowDialog()
         End Sub
     End Class
 
