@@ -1,13 +1,7 @@
-Imports PPB.PPB_Class
-Imports PPB.Cal_class
 Imports System.IO.Ports
 Imports System.Runtime.InteropServices
 Imports System.Windows.Forms.DataVisualization.Charting
-Imports PPB.DB_loc.ConnectionsType
 Imports System.Drawing.Drawing2D
-Imports PPB.Hysotry_log.Hist_op
-Imports PPB.Setlimits
-Imports PPB.Update_driver
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
