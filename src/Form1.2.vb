@@ -627,11 +627,11 @@ Partial Public Class Form1
             ' The stored string is compared to 1 numerically. A non-numeric value throws and
             ' leaves auto-connect off.
             If GetSetting("Pegasus", instance, "autoconnect") = 1 Then
-                autoconnect_check.Checked = 1
+                autoconnect_check.Checked = True
                 ConnectButton_Click(sender, e)
 
             Else
-                autoconnect_check.Checked = 0
+                autoconnect_check.Checked = False
             End If
         Catch ex As Exception
 

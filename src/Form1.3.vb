@@ -53,7 +53,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub LedOnOffSwitch1_Click(sender As Object, e As EventArgs) Handles LedOnOffSwitch1.Click
-        If LedOnOffSwitch1.Toggled = 0 Then
+        If LedOnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.Toggled Then
             CommandString("PL:1", False)
         Else
             CommandString("PL:0", False)

@@ -10,7 +10,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DewBLabel_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DewBLabel.KeyPress
         Try
-            If e.KeyChar = Chr(13) Then
+            If e.KeyChar = ChrW(Keys.Enter) Then
                 DewBLabel.ReadOnly = True
                 DewBLabel.BorderStyle = BorderStyle.None
                 SendKeys.Send("{TAB}")

@@ -39,11 +39,11 @@ Public Class JobTests
             Click(form, "Out1Label_Click")
             Assert.False(form.Out1Label.ReadOnly)
             form.Out1Label.Text = "Scope"
-            Run(form, "Out1Label_KeyPress", form.Out1Label, New KeyPressEventArgs(ChrW(13)))
+            Run(form, "Out1Label_KeyPress", form.Out1Label, New KeyPressEventArgs(ChrW(Keys.Enter)))
             Assert.True(form.Out1Label.ReadOnly)
             Assert.Equal("Scope", GetSetting("Pegasus", "PPB", "quadout_name"))
             form.Out1Label.Text = ""
-            Run(form, "Out1Label_KeyPress", form.Out1Label, New KeyPressEventArgs(ChrW(13)))
+            Run(form, "Out1Label_KeyPress", form.Out1Label, New KeyPressEventArgs(ChrW(Keys.Enter)))
             Assert.Equal("Quad Output", form.Out1Label.Text)
             Assert.Equal("Quad Output", GetSetting("Pegasus", "PPB", "quadout_name"))
         Finally
