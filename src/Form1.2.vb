@@ -43,7 +43,7 @@ Partial Public Class Form1
 
                 Try
                 'ST - Temp
-                If returnData.ToString = "ST" Then
+                If returnData = "ST" Then
                     ' Invariant culture keeps '.' as the decimal separator whatever the Windows
                     ' locale, so the driver can parse the value.
                     Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(Convert.ToString(temp_raw, CultureInfo.InvariantCulture))
@@ -51,83 +51,83 @@ Partial Public Class Form1
 
 
                     'DP - Dewpoint 
-                ElseIf returnData.ToString = "DP" Then
+                ElseIf returnData = "DP" Then
                     Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(Convert.ToString(dp_raw, CultureInfo.InvariantCulture))
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
                     'RH - Humidity
-                ElseIf returnData.ToString = "RH" Then
+                ElseIf returnData = "RH" Then
                     Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(CStr(rh))
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
                     'Connected
-                ElseIf returnData.ToString = "S#" Then
+                ElseIf returnData = "S#" Then
                     Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes("1")
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
                     'Probe
-                ElseIf returnData.ToString = "P#" Then
+                ElseIf returnData = "P#" Then
                     Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes("PPB_OK")
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
                     'Query
-                ElseIf returnData.ToString = "PA" Then
+                ElseIf returnData = "PA" Then
                     ' Carriage returns are removed so the reply is one clean line after the "PA:"
                     ' prefix.
                     Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes("PA:" & PAcom.Replace(vbCr, ""))
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
 
-                ElseIf returnData.ToString = "P1:0" Then
+                ElseIf returnData = "P1:0" Then
                     ' The exact request text is forwarded to the device, the switch in the UI is
                     ' updated to match, and the request is echoed back as confirmation.
-                    CommandString(returnData.ToString)
+                    CommandString(returnData)
                     OnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.NotToggled
-                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData.ToString)
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData)
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
-                ElseIf returnData.ToString = "P1:1" Then
-                    CommandString(returnData.ToString)
+                ElseIf returnData = "P1:1" Then
+                    CommandString(returnData)
                     OnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.Toggled
-                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData.ToString)
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData)
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
-                ElseIf returnData.ToString = "P2:0" Then
-                    CommandString(returnData.ToString)
+                ElseIf returnData = "P2:0" Then
+                    CommandString(returnData)
                     OnOffSwitch2.Toggled = LogInOnOffSwitch.Toggles.NotToggled
-                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData.ToString)
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData)
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
-                ElseIf returnData.ToString = "P2:1" Then
-                    CommandString(returnData.ToString)
+                ElseIf returnData = "P2:1" Then
+                    CommandString(returnData)
                     OnOffSwitch2.Toggled = LogInOnOffSwitch.Toggles.Toggled
-                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData.ToString)
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData)
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
-                ElseIf returnData.ToString.Contains("P3:") Then
+                ElseIf returnData.Contains("P3:") Then
                     ' The command goes to the device before the track bar is set. A level outside
                     ' the bar's Minimum..Maximum, or a non-numeric value, throws only after the
                     ' device already has it.
-                    CommandString(returnData.ToString)
-                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData.ToString)
-                    DewTrackBar1.Value = CInt(toks(1).ToString)
+                    CommandString(returnData)
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData)
+                    DewTrackBar1.Value = CInt(toks(1))
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
-                ElseIf returnData.ToString.Contains("P4:") Then
-                    CommandString(returnData.ToString)
-                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData.ToString)
-                    DewTrackBar2.Value = CInt(toks(1).ToString)
+                ElseIf returnData.Contains("P4:") Then
+                    CommandString(returnData)
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData)
+                    DewTrackBar2.Value = CInt(toks(1))
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
 
-                ElseIf returnData.ToString = "PD:0" Then
-                    CommandString(returnData.ToString)
-                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData.ToString)
+                ElseIf returnData = "PD:0" Then
+                    CommandString(returnData)
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData)
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
                     AutoDewCheck.Checked = False
 
-                ElseIf returnData.ToString = "PD:1" Then
-                    CommandString(returnData.ToString)
-                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData.ToString)
+                ElseIf returnData = "PD:1" Then
+                    CommandString(returnData)
+                    Dim sendBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(returnData)
                     ascomServer.Send(sendBuffer, sendBuffer.Length, RemoteIpEndPoint)
                     AutoDewCheck.Checked = True
 
@@ -329,12 +329,12 @@ Partial Public Class Form1
             If imperial = True Then
                 ' Celsius to Fahrenheit, rounded to one decimal: 21.5 gives 21.5 * 1.8 + 32 =
                 ' 70.7.
-                Return (Math.Round((((t)) * 1.8 + 32), 1))
+                Return Math.Round(t * 1.8 + 32, 1)
             Else
-                Return (Math.Round((((t))), 1))
+                Return Math.Round(t, 1)
             End If
         Catch
-            Return (Math.Round((((t))), 1))
+            Return Math.Round(t, 1)
         End Try
 
     End Function
@@ -459,7 +459,7 @@ Partial Public Class Form1
             OnOffSwitch2.Toggled = LogInOnOffSwitch.Toggles.NotToggled
 
             SerialPort1.Close()
-            ConnectButton.BaseColour = Color.FromArgb(CType(CType(42, Byte), Integer), CType(CType(42, Byte), Integer), CType(CType(42, Byte), Integer))
+            ConnectButton.BaseColour = Color.FromArgb(42, 42, 42)
             ConnectButton.Text = "Connect"
             ConnectButton.Enabled = True
             ConnectButtonTool.ToolTipText = "Connect to device"
@@ -569,7 +569,7 @@ Partial Public Class Form1
         LabelNotSupport.BringToFront()
 
 
-        LabelVersion.Text = "Software: " + String.Format(My.Application.Info.Version.ToString())
+        LabelVersion.Text = "Software: " + My.Application.Info.Version.ToString()
 
         BTComboBox.SelectedText = GetSetting("Pegasus", instance, "serialport")
         BTComboBox.Items.Add(GetSetting("Pegasus", instance, "serialport"))
@@ -664,7 +664,7 @@ Partial Public Class Form1
         Try
             ' An entry containing "(COM" selects that port directly. Anything else, such as "Auto
             ' Select", falls through to discovery. "PPBABC (COM5)" gives ComPortName "COM5".
-            If BTComboBox.Text.ToString.Contains("(COM") And isConnected = False Then
+            If BTComboBox.Text.Contains("(COM") And isConnected = False Then
                 SaveSetting("Pegasus", instance, "serialport", BTComboBox.Text)
                 Dim Port As String = BTComboBox.Text
                 Try

@@ -274,12 +274,12 @@ Partial Public Class Form1
             xs_groupbox.Enabled = True
             xs_groupbox.TextColour = Color.LimeGreen
             xs_groupbox.Refresh()
-            Dim attr() As String = xs.Split(CChar("#"))
+            Dim attr() As String = xs.Split("#"c)
             xs_focus_pos_label.Text = attr(1)
 
             ' This parse is outside the Try. A reply without a '#' field throws to the caller of
             ' xs_attr_fetch. A second field of 1 means running, and any other number means idle.
-            If CDbl(CommandString("XS:1", False).Split(CChar("#"))(1)) = 1 Then
+            If CDbl(CommandString("XS:1", False).Split("#"c)(1)) = 1 Then
                 xs_motor_gif.Image = My.Resources.gear1
                 xs_motor_move_label.Text = "RUNNING"
                 xs_motor_move_label.ForeColor = Color.Red
@@ -298,7 +298,7 @@ Partial Public Class Form1
 
                 Try
 
-                    Dim xs_stp As String = CommandString("XS:7", False).Split(CChar("#"))(1)
+                    Dim xs_stp As String = CommandString("XS:7", False).Split("#"c)(1)
                     ' The String reply is compared with an Integer, so it is converted to a
                     ' number. A non-numeric reply throws here. The catch then skips the step,
                     ' direction and backlash reads, and they are not retried while the motor stays
@@ -332,7 +332,7 @@ Partial Public Class Form1
                     End If
 
 
-                    Dim xs_STep As String = CommandString("XS:9", False).Split(CChar("#"))(1)
+                    Dim xs_STep As String = CommandString("XS:9", False).Split("#"c)(1)
                     If xs_STep = 1 Then
                         xs_stepfull.Checked = True
                         xs_stephalf.Checked = False
@@ -362,13 +362,13 @@ Partial Public Class Form1
                     End If
 
 
-                    Dim xs_dir As String = CommandString("XS:8", False).Split(CChar("#"))(1)
+                    Dim xs_dir As String = CommandString("XS:8", False).Split("#"c)(1)
                     If xs_dir = 2 Then
                         xs_reverse.CheckState = CheckState.Checked
                     Else
                         xs_reverse.CheckState = CheckState.Unchecked
                     End If
-                    Dim xs_backlash_number As String = CommandString("XS:11", False).Split(CChar("#"))(1)
+                    Dim xs_backlash_number As String = CommandString("XS:11", False).Split("#"c)(1)
                     If CDbl(xs_backlash_number) > 0 Then
                         xs_backlash_steps.CheckState = CheckState.Checked
                         xs_backlash_steps.ToolTipText = "Backlash Steps (" & xs_backlash_number & ")"
