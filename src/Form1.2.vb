@@ -340,9 +340,6 @@ Partial Public Class Form1
     End Function
     Public Function battlevel(ByVal b As Double) As Double
 
-        Dim ni = New CultureInfo("en-US", False).NumberFormat
-
-
         ' Maps the battery voltage to a percent step, for example 12.45 V gives 70%, and anything
         ' below 11.6 V gives 10%. The input is returned as is.
         If b >= 12.7 Then

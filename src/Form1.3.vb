@@ -207,17 +207,13 @@ Partial Public Class Form1
 
         While isConnected = True
 
-            Dim nfi As NumberFormatInfo
-            Dim ci As New CultureInfo("en-US", False)
-
-            nfi = ci.NumberFormat
+            Dim nfi As NumberFormatInfo = New CultureInfo("en-US", False).NumberFormat
             Try
-                Dim checkfirmware As String = CommandString("PA", False)
-                PAcom = checkfirmware
+                PAcom = CommandString("PA", False)
                 ' PA reply fields as used below: 0 contains "PPB", 1 input volts, 2 raw current, 3
                 ' temperature or "nan", 4 RH, 5 dew point, 6 and 7 output states, 8 and 9 dew
                 ' levels, 10 auto-dew flag, 12 regulated voltage.
-                Dim materials As String() = checkfirmware.Split(New Char() {":"c})
+                Dim materials As String() = PAcom.Split(New Char() {":"c})
 
                 ' Runs once per connection, on the first PA reply whose first field contains
                 ' "PPB". It resets the counters, unlocks the controls and copies the device state
@@ -542,9 +538,7 @@ Partial Public Class Form1
                     If firmware >= 2 Then
                         Try
                             Dim amp_hour As String()
-                            Dim amp_curr As String
                             amp_hour = CommandString("PS", False).Split(New Char() {":"c})
-                            amp_curr = amp_hour(1)
                             label_avgcurrent.Text = amp_hour(1)
                             label_aph.Text = amp_hour(2)
                             label_wph.Text = amp_hour(3)
