@@ -213,12 +213,12 @@ Partial Public Class Form1
                 ' PA reply fields as used below: 0 contains "PPB", 1 input volts, 2 raw current, 3
                 ' temperature or "nan", 4 RH, 5 dew point, 6 and 7 output states, 8 and 9 dew
                 ' levels, 10 auto-dew flag, 12 regulated voltage.
-                Dim materials As String() = PAcom.Split(New Char() {":"c})
+                Dim pa_fields As String() = PAcom.Split(New Char() {":"c})
 
                 ' Runs once per connection, on the first PA reply whose first field contains
                 ' "PPB". It resets the counters, unlocks the controls and copies the device state
                 ' into the UI.
-                If materials(0).Contains("PPB") And JustConnected = True Then
+                If pa_fields(0).Contains("PPB") And JustConnected = True Then
                     ConnectButtonTool.Image = My.Resources.icons8_connected_40
                     JustConnected = False
                     force_disconnect = False
@@ -236,13 +236,13 @@ Partial Public Class Form1
 
                     BTComboBox.Enabled = False
 
-                    If materials(6) = "1" Then
+                    If pa_fields(6) = "1" Then
                         OnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.Toggled
                     Else
                         OnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.NotToggled
                     End If
 
-                    If materials(7) = "1" Then
+                    If pa_fields(7) = "1" Then
                         OnOffSwitch2.Toggled = LogInOnOffSwitch.Toggles.Toggled
                     Else
                         OnOffSwitch2.Toggled = LogInOnOffSwitch.Toggles.NotToggled
@@ -339,8 +339,8 @@ Partial Public Class Form1
                             LabelBattHelp.SendToBack()
                             LabelNotSupport.SendToBack()
                             ' Read only on this branch. The field must parse as an Int16.
-                            RegVoltCombo.Text = Convert.ToInt16(materials(12), nfi) 'Get Voltage Value
-                            temp_volt_selector = Convert.ToInt16(materials(12), nfi) 'Get Voltage Value
+                            RegVoltCombo.Text = Convert.ToInt16(pa_fields(12), nfi) 'Get Voltage Value
+                            temp_volt_selector = Convert.ToInt16(pa_fields(12), nfi) 'Get Voltage Value
                             RegVoltCombo.Refresh()
                             model_label.Text = "Model: " & ppbrev
 
@@ -416,7 +416,7 @@ Partial Public Class Form1
                     LedOnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.Toggled
 
                     ' The string is compared to the number 1 numerically.
-                    If materials(10) = 1 Then
+                    If pa_fields(10) = 1 Then
                         AutoDewCheck.Checked = True
                         DewTrackBar1.Enabled = False
                         DewTrackBar2.Enabled = False
@@ -428,8 +428,8 @@ Partial Public Class Form1
 
                     ' The strings are converted to the bar's integer Value. Assigning Value can
                     ' fire the ValueChanged handlers, which send P3/P4 back.
-                    DewTrackBar1.Value = materials(8)
-                    DewTrackBar2.Value = materials(9)
+                    DewTrackBar1.Value = pa_fields(8)
+                    DewTrackBar2.Value = pa_fields(9)
                     PowerGlobalStrip.Enabled = True
                     OnOffSwitch1.Enabled = True
                     OnOffSwitch2.Enabled = True
@@ -444,12 +444,12 @@ Partial Public Class Form1
 
                 End If
 
-                If materials(0).Contains("PPB") = True Then
+                If pa_fields(0).Contains("PPB") = True Then
                     notCon = 0
-                    txtboxVoltage.Text = materials(1) & "V"
+                    txtboxVoltage.Text = pa_fields(1) & "V"
                     ' Raw field divided by 65, shown to one decimal: "130" gives "2.0". curr is
                     ' the string that is charted below.
-                    curr = FormatNumber(materials(2) / 65, 1)
+                    curr = FormatNumber(pa_fields(2) / 65, 1)
 
                     Try
                         If Not fet_calc Then
@@ -469,7 +469,7 @@ Partial Public Class Form1
                     End Try
 
                     Try
-                        voltage = battlevel(Convert.ToDouble(materials(1), CultureInfo.InvariantCulture))
+                        voltage = battlevel(Convert.ToDouble(pa_fields(1), CultureInfo.InvariantCulture))
                     Catch
                     End Try
 
@@ -477,14 +477,14 @@ Partial Public Class Form1
 
                         ' "nan" marks a non-working sensor. temp and dp pass through tempconv,
                         ' while temp_raw and dp_raw keep the parsed readings.
-                        If materials(3) <> "nan" Then
-                            temp = tempconv(Convert.ToDouble(materials(3), CultureInfo.InvariantCulture))
-                            temp_raw = Convert.ToDouble(materials(3), CultureInfo.InvariantCulture)
-                            rh = Convert.ToDouble(materials(4), nfi)
-                            dp = tempconv(Convert.ToDouble(materials(5), CultureInfo.InvariantCulture))
-                            dp_raw = Convert.ToDouble(materials(5), CultureInfo.InvariantCulture)
+                        If pa_fields(3) <> "nan" Then
+                            temp = tempconv(Convert.ToDouble(pa_fields(3), CultureInfo.InvariantCulture))
+                            temp_raw = Convert.ToDouble(pa_fields(3), CultureInfo.InvariantCulture)
+                            rh = Convert.ToDouble(pa_fields(4), nfi)
+                            dp = tempconv(Convert.ToDouble(pa_fields(5), CultureInfo.InvariantCulture))
+                            dp_raw = Convert.ToDouble(pa_fields(5), CultureInfo.InvariantCulture)
                             txtboxTemp.Text = temp & temp_symbol
-                            txtboxRH.Text = materials(4) & "%"
+                            txtboxRH.Text = pa_fields(4) & "%"
                             txtboxDP.Text = dp & temp_symbol
                             WarnBox.Visible = False
 
@@ -551,7 +551,7 @@ Partial Public Class Form1
                         ' Outside 11 to 14.3 V, every poll shows the warning and turns both
                         ' outputs and both dew channels off. This repeats for as long as the
                         ' reading stays out of range.
-                        If Convert.ToDouble(materials(1), nfi) > 14.3 Or Convert.ToDouble(materials(1), nfi) < 11 Then
+                        If Convert.ToDouble(pa_fields(1), nfi) > 14.3 Or Convert.ToDouble(pa_fields(1), nfi) < 11 Then
                             voltBox.Visible = True
                             OnOffSwitch1.Toggled = LogInOnOffSwitch.Toggles.NotToggled
                             OnOffSwitch2.Toggled = LogInOnOffSwitch.Toggles.NotToggled
@@ -569,8 +569,8 @@ Partial Public Class Form1
                 ' With auto-dew on, the device sets the dew levels, and the bars follow it on
                 ' every pass.
                 If AutoDewCheck.Checked = True Then
-                    DewTrackBar1.Value = materials(8)
-                    DewTrackBar2.Value = materials(9)
+                    DewTrackBar1.Value = pa_fields(8)
+                    DewTrackBar2.Value = pa_fields(9)
                 End If
                 ' The pause sits inside the Try, so a pass that throws earlier skips it and polls
                 ' again at once.

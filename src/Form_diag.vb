@@ -28,11 +28,11 @@ Public Class Form_diag
             Report("Firmware", Double.TryParse(version, NumberStyles.Float, CultureInfo.InvariantCulture, number), version)
 
             ' The same range the poll loop accepts before it switches everything off.
-            Dim materials As String() = Ask("PA").Split(":"c)
+            Dim pa_fields As String() = Ask("PA").Split(":"c)
             Dim volts As Double
-            Dim inRange As Boolean = materials.Length > 1 AndAlso Double.TryParse(materials(1), NumberStyles.Float, CultureInfo.InvariantCulture, volts) AndAlso volts >= 11 And volts <= 14.3
-            Report("Input voltage", inRange, If(materials.Length > 1, materials(1) & "V", ""))
-            Report("Environment sensor", materials.Length > 3 AndAlso materials(3) <> "nan", If(materials.Length > 3, materials(3), ""))
+            Dim inRange As Boolean = pa_fields.Length > 1 AndAlso Double.TryParse(pa_fields(1), NumberStyles.Float, CultureInfo.InvariantCulture, volts) AndAlso volts >= 11 And volts <= 14.3
+            Report("Input voltage", inRange, If(pa_fields.Length > 1, pa_fields(1) & "V", ""))
+            Report("Environment sensor", pa_fields.Length > 3 AndAlso pa_fields(3) <> "nan", If(pa_fields.Length > 3, pa_fields(3), ""))
         Catch ex As Exception
             Report("Communication", False, ex.Message)
         End Try
