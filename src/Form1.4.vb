@@ -555,9 +555,9 @@ Partial Public Class Form1
 
                 Dim PropertyBuffer(2048) As Byte
                 Dim PropertyBufferSize As Integer = 0
-                Dim property_value As UInteger = 0
-                Dim property_value2 As UInteger = 0
-                Dim properties As String = ""
+                Dim parent_inst As UInteger = 0
+                Dim child_inst As UInteger = 0
+                Dim parent_id As String = ""
 
                 ' CbSize must hold the structure size before every SetupDiEnumDeviceInfo call, or
                 ' the call fails.
@@ -565,45 +565,45 @@ Partial Public Class Form1
 
                 result = Form1.SetupDiEnumDeviceInfo(lpDeviceInfoSet, MemberIndex, DeviceInfoData)
 
-                If Form1.CM_Get_Parent(property_value, DeviceInfoData.DevInst, 0) = 0 Then
+                If Form1.CM_Get_Parent(parent_inst, DeviceInfoData.DevInst, 0) = 0 Then
                     PropertyBufferSize = 0
 
-                    Form1.CM_Get_Device_ID_Size(PropertyBufferSize, property_value, 0)
+                    Form1.CM_Get_Device_ID_Size(PropertyBufferSize, parent_inst, 0)
 
-                    If Form1.CM_Get_Device_ID(property_value, PropertyBuffer, PropertyBuffer.Length \ 2, 0) = 0 Then
+                    If Form1.CM_Get_Device_ID(parent_inst, PropertyBuffer, PropertyBuffer.Length \ 2, 0) = 0 Then
                         ' CM_Get_Device_ID_Size gives the length in characters without the
                         ' terminator. UTF-16 uses 2 bytes per character, so 20 characters read 40
                         ' bytes.
-                        properties = System.Text.Encoding.Unicode.GetString(PropertyBuffer, 0, PropertyBufferSize * 2)
+                        parent_id = System.Text.Encoding.Unicode.GetString(PropertyBuffer, 0, PropertyBufferSize * 2)
                     End If
                 End If
 
-                Dim child As Boolean = (Form1.CM_Get_Child(property_value2, DeviceInfoData.DevInst, 0) = 0)
+                Dim child As Boolean = (Form1.CM_Get_Child(child_inst, DeviceInfoData.DevInst, 0) = 0)
 
-                If properties.StartsWith("USB\") And child Then
+                If parent_id.StartsWith("USB\") And child Then
 
-                    Dim PropertyBuffer1(2048) As Byte
+                    Dim HardwareIdBuffer(2048) As Byte
 
                     PropertyBufferSize = 0
-                    Form1.SetupDiGetDeviceRegistryProperty(lpDeviceInfoSet, DeviceInfoData, Form1.SetupDiGetDeviceRegisTryPropertyEnum.SPDRP_HARDWAREID, IntPtr.Zero, PropertyBuffer1, 2048, PropertyBufferSize)
+                    Form1.SetupDiGetDeviceRegistryProperty(lpDeviceInfoSet, DeviceInfoData, Form1.SetupDiGetDeviceRegisTryPropertyEnum.SPDRP_HARDWAREID, IntPtr.Zero, HardwareIdBuffer, 2048, PropertyBufferSize)
                     ' This size comes back in bytes, so it is not doubled. The hardware ID is a
                     ' multi-string list, and StartsWith tests only its first entry.
-                    Dim ProStr As String = System.Text.Encoding.Unicode.GetString(PropertyBuffer1, 0, PropertyBufferSize)
+                    Dim HardwareId As String = System.Text.Encoding.Unicode.GetString(HardwareIdBuffer, 0, PropertyBufferSize)
 
                     PropertyBufferSize = 0
                     ' The standard property key; pid 4 selects the bus-reported device
                     ' description.
                     DEVPKEY_Device_BusReportedDeviceDesc = New DEVPROPKEY With {.fmtid = New Guid("540B947E-8B40-45BC-A8A2-6A0B894CBDA2"), .pid = 4}
                     Dim propertyType As UInteger = 0
-                    Dim Property1 As IntPtr = Marshal.AllocHGlobal(260 * Marshal.SystemDefaultCharSize)
-                    Form1.SetupDiGetDeviceProperty(lpDeviceInfoSet, DeviceInfoData, DEVPKEY_Device_BusReportedDeviceDesc, propertyType, Property1, 260 * Marshal.SystemDefaultCharSize, PropertyBufferSize, 0)
+                    Dim DescriptionBuffer As IntPtr = Marshal.AllocHGlobal(260 * Marshal.SystemDefaultCharSize)
+                    Form1.SetupDiGetDeviceProperty(lpDeviceInfoSet, DeviceInfoData, DEVPKEY_Device_BusReportedDeviceDesc, propertyType, DescriptionBuffer, 260 * Marshal.SystemDefaultCharSize, PropertyBufferSize, 0)
 
-                    Dim friend_name As String = Marshal.PtrToStringUni(Property1)
-                    Marshal.FreeHGlobal(Property1)
+                    Dim description As String = Marshal.PtrToStringUni(DescriptionBuffer)
+                    Marshal.FreeHGlobal(DescriptionBuffer)
 
-                    If ProStr.StartsWith("USB\VID_0403&PID_6015") And friend_name.StartsWith("PPB") Then
+                    If HardwareId.StartsWith("USB\VID_0403&PID_6015") And description.StartsWith("PPB") Then
                         Form1.SetupDiDestroyDeviceInfoList(lpDeviceInfoSet)
-                        Return friend_name
+                        Return description
                     End If
                 End If
                 MemberIndex += 1
