@@ -536,18 +536,18 @@ Partial Public Class Form1
     ''' returns Nothing.
     ''' </summary>
     Private Function ppb_revision() As String
-        Dim DeviceInfoData As Form1.SP_DEVINFO_DATA
+        Dim DeviceInfoData As SP_DEVINFO_DATA
         Dim GUID_DEVCLASS_NULL As Guid
         GUID_DEVCLASS_NULL = New Guid()
 
-        Dim Flag As Form1.DiGetClassFlags = Form1.DiGetClassFlags.DIGCF_PRESENT Or Form1.DiGetClassFlags.DIGCF_ALLCLASSES Or Form1.DiGetClassFlags.DIGCF_PROFILE 'All devices present on system
+        Dim Flag As DiGetClassFlags = DiGetClassFlags.DIGCF_PRESENT Or DiGetClassFlags.DIGCF_ALLCLASSES Or DiGetClassFlags.DIGCF_PROFILE 'All devices present on system
 
         Try
 
 
             Dim MemberIndex As Integer = 0
 
-            Dim lpDeviceInfoSet As System.IntPtr = Form1.SetupDiGetClassDevs(GUID_DEVCLASS_NULL, Nothing, IntPtr.Zero, Flag)
+            Dim lpDeviceInfoSet As System.IntPtr = SetupDiGetClassDevs(GUID_DEVCLASS_NULL, Nothing, IntPtr.Zero, Flag)
 
             Dim result As Boolean
 
@@ -563,14 +563,14 @@ Partial Public Class Form1
                 ' the call fails.
                 DeviceInfoData.CbSize = CType(Marshal.SizeOf(DeviceInfoData), UInteger)
 
-                result = Form1.SetupDiEnumDeviceInfo(lpDeviceInfoSet, MemberIndex, DeviceInfoData)
+                result = SetupDiEnumDeviceInfo(lpDeviceInfoSet, MemberIndex, DeviceInfoData)
 
-                If Form1.CM_Get_Parent(parent_inst, DeviceInfoData.DevInst, 0) = 0 Then
+                If CM_Get_Parent(parent_inst, DeviceInfoData.DevInst, 0) = 0 Then
                     PropertyBufferSize = 0
 
-                    Form1.CM_Get_Device_ID_Size(PropertyBufferSize, parent_inst, 0)
+                    CM_Get_Device_ID_Size(PropertyBufferSize, parent_inst, 0)
 
-                    If Form1.CM_Get_Device_ID(parent_inst, PropertyBuffer, PropertyBuffer.Length \ 2, 0) = 0 Then
+                    If CM_Get_Device_ID(parent_inst, PropertyBuffer, PropertyBuffer.Length \ 2, 0) = 0 Then
                         ' CM_Get_Device_ID_Size gives the length in characters without the
                         ' terminator. UTF-16 uses 2 bytes per character, so 20 characters read 40
                         ' bytes.
@@ -578,14 +578,14 @@ Partial Public Class Form1
                     End If
                 End If
 
-                Dim child As Boolean = (Form1.CM_Get_Child(child_inst, DeviceInfoData.DevInst, 0) = 0)
+                Dim child As Boolean = (CM_Get_Child(child_inst, DeviceInfoData.DevInst, 0) = 0)
 
                 If parent_id.StartsWith("USB\") And child Then
 
                     Dim HardwareIdBuffer(2048) As Byte
 
                     PropertyBufferSize = 0
-                    Form1.SetupDiGetDeviceRegistryProperty(lpDeviceInfoSet, DeviceInfoData, Form1.SetupDiGetDeviceRegisTryPropertyEnum.SPDRP_HARDWAREID, IntPtr.Zero, HardwareIdBuffer, 2048, PropertyBufferSize)
+                    SetupDiGetDeviceRegistryProperty(lpDeviceInfoSet, DeviceInfoData, SetupDiGetDeviceRegisTryPropertyEnum.SPDRP_HARDWAREID, IntPtr.Zero, HardwareIdBuffer, 2048, PropertyBufferSize)
                     ' This size comes back in bytes, so it is not doubled. The hardware ID is a
                     ' multi-string list, and StartsWith tests only its first entry.
                     Dim HardwareId As String = System.Text.Encoding.Unicode.GetString(HardwareIdBuffer, 0, PropertyBufferSize)
@@ -596,20 +596,20 @@ Partial Public Class Form1
                     DEVPKEY_Device_BusReportedDeviceDesc = New DEVPROPKEY With {.fmtid = New Guid("540B947E-8B40-45BC-A8A2-6A0B894CBDA2"), .pid = 4}
                     Dim propertyType As UInteger = 0
                     Dim DescriptionBuffer As IntPtr = Marshal.AllocHGlobal(260 * Marshal.SystemDefaultCharSize)
-                    Form1.SetupDiGetDeviceProperty(lpDeviceInfoSet, DeviceInfoData, DEVPKEY_Device_BusReportedDeviceDesc, propertyType, DescriptionBuffer, 260 * Marshal.SystemDefaultCharSize, PropertyBufferSize, 0)
+                    SetupDiGetDeviceProperty(lpDeviceInfoSet, DeviceInfoData, DEVPKEY_Device_BusReportedDeviceDesc, propertyType, DescriptionBuffer, 260 * Marshal.SystemDefaultCharSize, PropertyBufferSize, 0)
 
                     Dim description As String = Marshal.PtrToStringUni(DescriptionBuffer)
                     Marshal.FreeHGlobal(DescriptionBuffer)
 
                     If HardwareId.StartsWith("USB\VID_0403&PID_6015") And description.StartsWith("PPB") Then
-                        Form1.SetupDiDestroyDeviceInfoList(lpDeviceInfoSet)
+                        SetupDiDestroyDeviceInfoList(lpDeviceInfoSet)
                         Return description
                     End If
                 End If
                 MemberIndex += 1
             Loop While result
 
-            Form1.SetupDiDestroyDeviceInfoList(lpDeviceInfoSet)
+            SetupDiDestroyDeviceInfoList(lpDeviceInfoSet)
 
 
         Catch ex As Exception
