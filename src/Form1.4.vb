@@ -298,24 +298,24 @@ Partial Public Class Form1
 
                 Try
 
-                    Dim xs_stp As String = CommandString("XS:7", False).Split("#"c)(1)
+                    Dim xs_speed As String = CommandString("XS:7", False).Split("#"c)(1)
                     ' The String reply is compared with an Integer, so it is converted to a
                     ' number. A non-numeric reply throws here. The catch then skips the step,
                     ' direction and backlash reads, and they are not retried while the motor stays
                     ' connected, because xs_init is already False.
-                    If xs_stp = 400 Then
+                    If xs_speed = 400 Then
                         xs_speed_pega.Checked = True
                         xs_speed_hsm.Checked = False
                         xs_speed_low.Checked = False
                         xs_speed_custom.Checked = False
 
-                    ElseIf xs_stp = 1000 Then
+                    ElseIf xs_speed = 1000 Then
                         xs_speed_pega.Checked = False
                         xs_speed_hsm.Checked = True
                         xs_speed_low.Checked = False
                         xs_speed_custom.Checked = False
 
-                    ElseIf xs_stp = 200 Then
+                    ElseIf xs_speed = 200 Then
                         xs_speed_pega.Checked = False
                         xs_speed_hsm.Checked = False
                         xs_speed_low.Checked = True
@@ -327,28 +327,28 @@ Partial Public Class Form1
                         xs_speed_low.Checked = False
                         xs_speed_custom.Checked = True
                         ' The five-character input allows up to 99999, which CInt takes whole.
-                        xs_speed_custom.Text = "Custom (" & CInt(xs_stp) & ")"
+                        xs_speed_custom.Text = "Custom (" & CInt(xs_speed) & ")"
 
                     End If
 
 
-                    Dim xs_STep As String = CommandString("XS:9", False).Split("#"c)(1)
-                    If xs_STep = 1 Then
+                    Dim xs_step As String = CommandString("XS:9", False).Split("#"c)(1)
+                    If xs_step = 1 Then
                         xs_stepfull.Checked = True
                         xs_stephalf.Checked = False
                         xs_step8.Checked = False
                         xs_step16.Checked = False
-                    ElseIf xs_STep = 2 Then
+                    ElseIf xs_step = 2 Then
                         xs_stepfull.Checked = False
                         xs_stephalf.Checked = True
                         xs_step8.Checked = False
                         xs_step16.Checked = False
-                    ElseIf xs_STep = 3 Then
+                    ElseIf xs_step = 3 Then
                         xs_stepfull.Checked = False
                         xs_stephalf.Checked = False
                         xs_step8.Checked = True
                         xs_step16.Checked = False
-                    ElseIf xs_STep = 4 Then
+                    ElseIf xs_step = 4 Then
                         xs_stepfull.Checked = False
                         xs_stephalf.Checked = False
                         xs_step8.Checked = False
