@@ -61,7 +61,7 @@ Public Class FocusTests
             Try
                 ConnectMotor(form)
                 Assert.True(WaitFor(Function() form.xs_backlash_steps.Checked), "no sync")
-                ' The reply's carriage return stays in the tooltip, as the first commit has it.
+                ' The reply's carriage return stays in the tooltip.
                 Assert.Equal("Backlash Steps (30)", form.xs_backlash_steps.ToolTipText.Replace(vbCr, ""))
                 Assert.Equal("Custom (750)", form.xs_speed_custom.Text)
                 Assert.True(form.xs_speed_custom.Checked And form.xs_stephalf.Checked And form.xs_reverse.Checked)
@@ -70,6 +70,20 @@ Public Class FocusTests
                 Close(form)
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedMotorPresetIsOnItsButtonsAfterLoad()
+        SaveSetting("Pegasus", "PPB", "motor_rate1", "250")
+        Dim form As PPB.Form1 = Nothing
+        Try
+            form = OpenMain()
+            Assert.Equal("250", form.xs_motor_step_plus_1.Text)
+            Assert.Equal("-250", form.xs_motor_step_min_1.Text)
+        Finally
+            DeleteSetting("Pegasus", "PPB", "motor_rate1")
+            If form IsNot Nothing Then Close(form)
+        End Try
     End Sub
 
 End Class

@@ -182,6 +182,25 @@ Public Class JobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DebugExportWritesTheLogIntoANewFolder()
+        ' MyDocuments is $HOME under Mono; tests/run gives a home of its own.
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Pegasus Astro", "PPB")
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Using answers As New Dialogs("OK")
+            Dim form As PPB.Form1 = OpenMain()
+            Try
+                form.lbConnections.Items.Add("P1:1--> line of the log")
+                Click(form, "LogInButton1_Click")
+                Dim files() As String = Directory.GetFiles(folder, "debug-*.txt")
+                Assert.Single(files)
+                Assert.Contains("P1:1--> line of the log", File.ReadAllText(files(0)))
+            Finally
+                Close(form)
+            End Try
+        End Using
+    End Sub
+
     ' This process's children whose command line holds all the words.
     Private Shared Function Children(ParamArray words() As String) As List(Of Integer)
         Dim found As New List(Of Integer)
@@ -246,6 +265,26 @@ Public Class JobTests
         Finally
             Close(form)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub GlobalOnAndOffSwitchBothOutputsAtTheDevice()
+        Using device As StandIn = Helpers.Device()
+            Dim form As PPB.Form1 = OpenMain()
+            Try
+                Connect(form)
+                Click(form, "GlobalONToolStripMenuItem_Click")
+                Assert.Equal({"1", "1"}, form.CommandString("PA").Split(":"c).Skip(6).Take(2).ToArray())
+                Assert.Equal(PPB.LogInOnOffSwitch.Toggles.Toggled, form.OnOffSwitch1.Toggled)
+                Assert.Equal(PPB.LogInOnOffSwitch.Toggles.Toggled, form.OnOffSwitch2.Toggled)
+
+                Click(form, "GlobalOFFToolStripMenuItem_Click")
+                Assert.Equal({"0", "0"}, form.CommandString("PA").Split(":"c).Skip(6).Take(2).ToArray())
+                Assert.Equal(PPB.LogInOnOffSwitch.Toggles.NotToggled, form.OnOffSwitch2.Toggled)
+            Finally
+                Close(form)
+            End Try
+        End Using
     End Sub
 
 End Class
