@@ -94,7 +94,7 @@ Partial Public Class Form1
     Private Sub ExportDatasetToCsv(ByVal MyDataSet As DataSet, chart_type As String)
         Dim dtTable As DataTable
         Dim sbBuilder As New System.Text.StringBuilder()
-        Dim blnHeader As Boolean = True
+        Dim blnFirstField As Boolean = True
 
 
         ' The writer is opened outside the Try, in the folder that the graph export creates. The
@@ -111,14 +111,14 @@ Partial Public Class Form1
             For Each dtTable In MyDataSet.Tables
                 For Each dtDataRow As DataRow In dtTable.Rows
                     ' Reset per row so the first field gets no leading separator.
-                    blnHeader = True
+                    blnFirstField = True
                     For Each objItem In dtDataRow.ItemArray
-                        If blnHeader = False Then
+                        If blnFirstField = False Then
                             sbBuilder.Append(";")
                         End If
 
                         sbBuilder.Append(objItem.ToString())
-                        blnHeader = False
+                        blnFirstField = False
                     Next
 
                     sbBuilder.Append(Environment.NewLine)

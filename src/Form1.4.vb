@@ -407,12 +407,12 @@ Partial Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' j comes from button text, so the text must convert to Integer or the call throws; the preset
-    ''' handlers only store numeric text. The label switches to RUNNING without waiting for the
-    ''' device, and the next xs_attr_fetch corrects it. The return value is always -1.
+    ''' steps comes from button text, so the text must convert to Integer or the call throws; the
+    ''' preset handlers only store numeric text. The label switches to RUNNING without waiting for
+    ''' the device, and the next xs_attr_fetch corrects it. The return value is always -1.
     ''' </summary>
-    Private Function move_ext_stepper(ByVal j As Integer) As Integer
-        CommandString("XS:4#" & j, False)
+    Private Function move_ext_stepper(ByVal steps As Integer) As Integer
+        CommandString("XS:4#" & steps, False)
         xs_motor_gif.Image = My.Resources.gear1
         xs_motor_move_label.ForeColor = Color.Red
         xs_motor_move_label.Text = "RUNNING"

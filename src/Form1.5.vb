@@ -180,9 +180,4 @@ Partial Class Form1
 
 #End Region
 
-
-#Region "Designer"
-
-#End Region
-
 End Class
